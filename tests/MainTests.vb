@@ -31,6 +31,22 @@ Public Class MainTests
         Assert.Empty(Application.OpenForms)
     End Sub
 
+    <Fact>
+    Public Sub AboutOpensWhileMainWaitsAndClosingItEnablesMain()
+        OnOwnThread(Sub()
+                        Dim main = MyProject.Forms.Main
+                        main.Show()
+                        For Each closing In {"button", "close box"}
+                            main.AboutButton.PerformClick()
+                            Assert.True(MyProject.Forms.AboutBigTeam.Visible)
+                            Assert.False(main.Enabled)
+                            If closing = "button" Then MyProject.Forms.AboutBigTeam.OKButton.PerformClick() Else MyProject.Forms.AboutBigTeam.Close()
+                            Assert.True(main.Enabled)
+                        Next
+                        main.Close()
+                    End Sub)
+    End Sub
+
     ' Runs a job on a UI thread of its own, so that the Application.Exit of one job ends no message loop of another.
     Private Shared Sub OnOwnThread(job As Action)
         Dim failure As Exception = Nothing
