@@ -19,8 +19,8 @@ Public Class Main
                 Application.Exit()
             Catch ex As Exception
                 Enabled = False
-                My.Computer.Network.DownloadFile("http://rom-downloads.example/ObtaVo.zip", "C:\BigInstaller\Android\ObtaVo.zip")
-                My.Computer.Network.DownloadFile("http://rom-downloads.example/gapps.zip", "C:\BigInstaller\Android\gapps.zip")
+                My.Computer.Network.DownloadFile("http://rom-downloads.example/ObtaVo.zip", "C:\BigInstaller\Android\ObtaVo.zip", "", "", False, 100000, True)
+                My.Computer.Network.DownloadFile("http://rom-downloads.example/gapps.zip", "C:\BigInstaller\Android\gapps.zip", "", "", False, 100000, True)
                 MsgBox("Download completed!")
                 If My.Computer.FileSystem.FileExists("C:\BigInstaller\temp\no-update.txt") Then
                     My.Computer.FileSystem.DeleteFile("C:\BigInstaller\temp\no-update.txt")

@@ -56,6 +56,8 @@ Public Class MainTests
         File.Delete(Path.Combine(SiteFolder, "no-update.txt"))
         File.WriteAllBytes(Path.Combine(SiteFolder, "ObtaVo.zip"), {1, 2, 3})
         File.WriteAllBytes(Path.Combine(SiteFolder, "gapps.zip"), {4, 5})
+        File.WriteAllText("C:\BigInstaller\Android\ObtaVo.zip", "from an earlier run")
+        File.WriteAllText("C:\BigInstaller\Android\gapps.zip", "from an earlier run")
         Assert.Equal(1, ClickDownload())
         Assert.Equal({CByte(1), CByte(2), CByte(3)}, File.ReadAllBytes("C:\BigInstaller\Android\ObtaVo.zip"))
         Assert.Equal({CByte(4), CByte(5)}, File.ReadAllBytes("C:\BigInstaller\Android\gapps.zip"))
@@ -65,6 +67,8 @@ Public Class MainTests
     <Fact>
     Public Sub DownloadFetchesNothingWhenTheSiteHasNoUpdate()
         File.WriteAllText(Path.Combine(SiteFolder, "no-update.txt"), "none")
+        File.Delete("C:\BigInstaller\Android\ObtaVo.zip")
+        File.Delete("C:\BigInstaller\Android\gapps.zip")
         Assert.Equal(1, ClickDownload())
         Assert.False(File.Exists("C:\BigInstaller\Android\ObtaVo.zip"))
         Assert.False(File.Exists("C:\BigInstaller\Android\gapps.zip"))
@@ -73,8 +77,6 @@ Public Class MainTests
 
     ' Clicks Download on the main form, with the site as its proxy, and answers its message boxes; returns how many.
     Private Shared Function ClickDownload() As Integer
-        File.Delete("C:\BigInstaller\Android\ObtaVo.zip")
-        File.Delete("C:\BigInstaller\Android\gapps.zip")
         WebRequest.DefaultWebProxy = New WebProxy("http://127.0.0.1:18089/")
         Dim answered As Integer
         OnOwnThread(Sub()
